@@ -427,6 +427,7 @@ Partial Module modCheckTables
 
             Dim strTableName As String = "BaAppointmentsOnline"
 
+            CreateTable(strTableName)
             NumericField(strTableName, "CustomerID")
             MemoField(strTableName, "EmailAddress")
             MemoField(strTableName, "ContactPhone")

@@ -95,7 +95,7 @@ Module modUtils
         End Try
     End Sub
 
-    Sub TextField(ByVal TableName As String, ByVal FieldName As String, ByVal FieldLength As Integer)
+    Sub TextField(ByVal TableName As String, ByVal FieldName As String, Optional ByVal FieldLength As Integer = 50)
         Try
             Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
