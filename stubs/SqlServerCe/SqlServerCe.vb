@@ -121,41 +121,57 @@ Namespace System.Data.SqlServerCe
     Public Class SqlCeParameterCollection
         Friend ReadOnly Items As New List(Of SqliteParameter)
 
-        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As SqliteParameter
-            Dim objParameter As New SqliteParameter(parameterName, value)
-            Items.Add(objParameter)
-            Return objParameter
-        End Function
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Items.Add(New SqliteParameter(parameterName, value))
+        End Sub
     End Class
 
     Public Class SqlCeDataReader
-        Private ReadOnly objReader As SqliteDataReader
+        Private ReadOnly lstNames As New List(Of String)
+        Private ReadOnly lstRows As New List(Of Object())
+        Private intRow As Integer = -1
 
+        ''' <summary>
+        ''' Reads every row at once and lets SQLite go, so that a reader the caller leaves open
+        ''' keeps no lock on the file (SQL Server Compact keeps none either).
+        ''' </summary>
         Friend Sub New(ByVal reader As SqliteDataReader)
-            objReader = reader
+            Using reader
+                For i As Integer = 0 To reader.FieldCount - 1
+                    lstNames.Add(reader.GetName(i))
+                Next
+                While reader.Read()
+                    Dim arrValues(reader.FieldCount - 1) As Object
+                    For i As Integer = 0 To reader.FieldCount - 1
+                        If reader.IsDBNull(i) Then
+                            arrValues(i) = DBNull.Value
+                        ElseIf reader.GetDataTypeName(i).StartsWith("datetime", StringComparison.OrdinalIgnoreCase) Then
+                            ' A datetime column is read from its text, whichever way the date was written.
+                            arrValues(i) = SqlCeDateCollation.ToDate(reader.GetString(i))
+                        Else
+                            arrValues(i) = reader.GetValue(i)
+                        End If
+                    Next
+                    lstRows.Add(arrValues)
+                End While
+            End Using
         End Sub
 
         Public Function Read() As Boolean
-            Return objReader.Read()
+            intRow += 1
+            Return intRow < lstRows.Count
         End Function
 
-        ''' <summary>
-        ''' The column's value; a datetime column is read from its text, whichever way the date was
-        ''' written.
-        ''' </summary>
+        ''' <summary>The column's value, found whatever the case of its name.</summary>
         Default Public ReadOnly Property Item(ByVal name As String) As Object
             Get
-                Dim intOrdinal As Integer = objReader.GetOrdinal(name)
-                If objReader.IsDBNull(intOrdinal) Then Return DBNull.Value
-                If objReader.GetDataTypeName(intOrdinal).StartsWith("datetime", StringComparison.OrdinalIgnoreCase) Then
-                    Return SqlCeDateCollation.ToDate(objReader.GetString(intOrdinal))
-                End If
-                Return objReader.GetValue(intOrdinal)
+                Dim intOrdinal As Integer = lstNames.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
+                If intOrdinal < 0 Then Throw New IndexOutOfRangeException(name)
+                Return lstRows(intRow)(intOrdinal)
             End Get
         End Property
 
         Public Sub Close()
-            objReader.Close()
         End Sub
     End Class
 
