@@ -172,7 +172,7 @@ Partial Module modCheckTables
             BooleanField(strTableName, "GradientBackground")
             BooleanField(strTableName, "AutoSizeColumns")
             BooleanField(strTableName, "UseEmployeeSchedule")
-            BooleanField(strTableName, "TimeOffColor")
+            NumericField(strTableName, "TimeOffColor")
             BooleanField(strTableName, "UseEmployeeServiceExclusions")
             BooleanField(strTableName, "AllowViewPrintHours")
 

@@ -256,11 +256,11 @@ Namespace Gravitybox.Controls
             Dim intY As Integer = pt.Y - AutoScrollPosition.Y - HeaderHeight
             If enmViewMode <> ViewModeConstants.Day OrElse intX < 0 OrElse intY < 0 Then Return False
             Dim intColumn As Integer = intX \ ColumnWidth
-            Dim intMinutes As Integer = intY \ RowHeight * enmTimeIncrement
+            Dim intMinutes As Integer = (intY \ RowHeight) * enmTimeIncrement
             If intColumn >= RoomCollection.Items.Count OrElse intMinutes >= intDayLength * 60 Then Return False
             Dim intStep As Integer = Math.Max(1, CInt(AppointmentTimeIncrement))
             room = RoomCollection.Items(intColumn)
-            time = dtMinDate.Date + dtStartTime.TimeOfDay.Add(TimeSpan.FromMinutes(intMinutes \ intStep * intStep))
+            time = dtMinDate.Date + dtStartTime.TimeOfDay.Add(TimeSpan.FromMinutes((intMinutes \ intStep) * intStep))
             Return True
         End Function
 

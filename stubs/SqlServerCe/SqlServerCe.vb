@@ -11,6 +11,7 @@ Namespace System.Data.SqlServerCe
 
     Public Class SqlCeConnection
         Friend Inner As SqliteConnection
+        Private Shared ReadOnly objIdle As New Dictionary(Of String, Stack(Of SqliteConnection))
         Private ReadOnly strFile As String
 
         Public Sub New()
@@ -19,6 +20,7 @@ Namespace System.Data.SqlServerCe
         Public Sub New(ByVal connectionString As String)
             Dim objMatch As Match = Regex.Match(connectionString, "Data Source\s*=\s*([^;]*)", RegexOptions.IgnoreCase)
             strFile = objMatch.Groups(1).Value.Trim().Replace("\", "/")
+            If strFile <> "" Then strFile = Path.GetFullPath(strFile)
         End Sub
 
         ''' <summary>Fails when the file is missing, as SQL Server Compact does.</summary>
@@ -27,12 +29,29 @@ Namespace System.Data.SqlServerCe
                 Throw New SqlCeException("The database file cannot be found. [ Data Source = " & strFile & " ]")
             End If
             SqlCeDateCollation.Register()
+            SyncLock objIdle
+                If objIdle.ContainsKey(strFile) AndAlso objIdle(strFile).Count > 0 Then
+                    Inner = objIdle(strFile).Pop()
+                    Exit Sub
+                End If
+            End SyncLock
             Inner = New SqliteConnection("Data Source=" & strFile)
             Inner.Open()
+            ' SQL Server Compact writes its changes to the file every few seconds rather than at
+            ' each statement; SQLite likewise leaves the flushing to the system here.
+            Using objPragma As New SqliteCommand("PRAGMA synchronous=OFF; PRAGMA journal_mode=MEMORY", Inner)
+                objPragma.ExecuteNonQuery()
+            End Using
         End Sub
 
+        ''' <summary>Keeps the SQLite connection for the next Open of the same file, as a pool does.</summary>
         Public Sub Close()
-            If Inner IsNot Nothing Then Inner.Close()
+            If Inner Is Nothing Then Exit Sub
+            SyncLock objIdle
+                If Not objIdle.ContainsKey(strFile) Then objIdle(strFile) = New Stack(Of SqliteConnection)
+                objIdle(strFile).Push(Inner)
+            End SyncLock
+            Inner = Nothing
         End Sub
     End Class
 
