@@ -74,7 +74,14 @@ Public MustInherit Class SalonTest
             Using dr = New SqliteCommand(strSQL, cn).ExecuteReader()
                 While dr.Read()
                     Dim arrRow(dr.FieldCount - 1) As Object
-                    dr.GetValues(arrRow)
+                    For i As Integer = 0 To dr.FieldCount - 1
+                        ' Date text that SQLite's reader cannot read as a date comes back as text.
+                        Try
+                            arrRow(i) = dr.GetValue(i)
+                        Catch ex As FormatException
+                            arrRow(i) = dr.GetString(i)
+                        End Try
+                    Next
                     lstRows.Add(arrRow)
                 End While
             End Using
