@@ -112,7 +112,7 @@ Public MustInherit Class SalonTest
         objTimer.Start()
     End Sub
 
-    ''' <summary>Answers every message box with its first button, keeping its text in Messages.</summary>
+    ''' <summary>Answers every message box with the named button, else its first, keeping its text in Messages.</summary>
     Protected Sub AnswerMessageBoxes(Optional ByVal strButton As String = Nothing)
         Dim objTimer As New Timer With {.Interval = 50}
         lstTimers.Add(objTimer)
@@ -120,7 +120,10 @@ Public MustInherit Class SalonTest
                                       For Each objForm In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList()
                                           Messages.Add(CStr(objForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objForm)))
                                           Dim arrButtons = CType(objForm.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objForm), Button())
-                                          arrButtons.First(Function(b) b IsNot Nothing AndAlso (strButton Is Nothing OrElse b.Text.Replace("&", "") = strButton)).PerformClick()
+                                          Dim lstButtons = arrButtons.Where(Function(b) b IsNot Nothing).ToList()
+                                          Dim objAnswer As Button = lstButtons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = strButton)
+                                          If objAnswer Is Nothing Then objAnswer = lstButtons.First()
+                                          objAnswer.PerformClick()
                                       Next
                                   End Sub
         objTimer.Start()
