@@ -194,10 +194,14 @@ Partial Module modUtils
         Return "" & ReadFirstValue("select ContactPhone as Value from CustomersMain where ID=@p0", CustomerID)
     End Function
 
-    ''' <summary>Opens the address in the system's web browser.</summary>
+    ''' <summary>Opens the address in the system's web browser (through xdg-open where there is no Windows shell).</summary>
     Sub DisplayURL(ByVal URL As String)
         Try
-            Process.Start(URL)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", URL)
+            Else
+                Process.Start(URL)
+            End If
         Catch ex As Exception
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")

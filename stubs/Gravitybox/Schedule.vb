@@ -182,7 +182,7 @@ Namespace Gravitybox.Controls
         Private ReadOnly Property ColumnWidth As Integer
             Get
                 If ColumnHeader.AutoFit AndAlso RoomCollection.Items.Count > 0 Then
-                    Return Math.Max(60, (ClientSize.Width - TimeWidth) \ RoomCollection.Items.Count)
+                    Return Math.Max(60, (ClientSize.Width - TimeWidth - SystemInformation.VerticalScrollBarWidth) \ RoomCollection.Items.Count)
                 End If
                 Return Math.Max(60, ColumnHeader.Size)
             End Get
