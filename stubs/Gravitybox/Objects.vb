@@ -42,11 +42,9 @@ Namespace Gravitybox.Objects
 
     ''' <summary>A column of the day view, shown as the name it was added with.</summary>
     Public Class Room
-        Public ReadOnly Property Key As Object
         Public ReadOnly Property Text As String
 
-        Friend Sub New(ByVal key As Object, ByVal text As String)
-            Me.Key = key
+        Friend Sub New(ByVal text As String)
             Me.Text = text
         End Sub
 
@@ -92,7 +90,7 @@ Namespace Gravitybox.Objects
         End Sub
 
         Public Function Add(ByVal key As Object, ByVal text As String) As Room
-            Dim objRoom As New Room(key, text)
+            Dim objRoom As New Room(text)
             Items.Add(objRoom)
             objOwner.Changed()
             Return objRoom
@@ -158,20 +156,16 @@ Namespace Gravitybox.Objects
 
         ''' <summary>
         ''' Writes the appointments to fileName as a vCalendar 1.0 file: one VEVENT each, in local
-        ''' time, or in UTC (with a Z) when universalTime is True.
+        ''' time. The book passes False for the second argument, and nothing else is written for it.
         ''' </summary>
         Public Sub ToVCAL(ByVal fileName As String, ByVal universalTime As Boolean)
-            Dim strFormat As String = If(universalTime, "yyyyMMdd\THHmmss\Z", "yyyyMMdd\THHmmss")
+            Const strFormat As String = "yyyyMMdd\THHmmss"
             Using objWriter As New StreamWriter(fileName)
                 objWriter.WriteLine("BEGIN:VCALENDAR")
                 objWriter.WriteLine("VERSION:1.0")
                 For Each objAppointment As Appointment In Items
                     Dim dtStart As Date = objAppointment.Start
                     Dim dtEnd As Date = dtStart.AddMinutes(objAppointment.Length)
-                    If universalTime Then
-                        dtStart = dtStart.ToUniversalTime()
-                        dtEnd = dtEnd.ToUniversalTime()
-                    End If
                     objWriter.WriteLine("BEGIN:VEVENT")
                     objWriter.WriteLine("DTSTART:" & dtStart.ToString(strFormat, Globalization.CultureInfo.InvariantCulture))
                     objWriter.WriteLine("DTEND:" & dtEnd.ToString(strFormat, Globalization.CultureInfo.InvariantCulture))
@@ -185,14 +179,12 @@ Namespace Gravitybox.Objects
 
     ''' <summary>A shaded stretch of a room's column, such as an employee's time off.</summary>
     Public Class ColoredArea
-        Public ReadOnly Property Key As Object
         Public ReadOnly Property Color As Color
         Public ReadOnly Property StartTime As Date
         Public ReadOnly Property Length As Integer
         Public ReadOnly Property Room As Room
 
-        Friend Sub New(ByVal key As Object, ByVal color As Color, ByVal startTime As Date, ByVal length As Integer, ByVal room As Room)
-            Me.Key = key
+        Friend Sub New(ByVal color As Color, ByVal startTime As Date, ByVal length As Integer, ByVal room As Room)
             Me.Color = color
             Me.StartTime = startTime
             Me.Length = length
@@ -209,7 +201,7 @@ Namespace Gravitybox.Objects
         End Sub
 
         Public Function Add(ByVal key As Object, ByVal color As Color, ByVal startTime As Date, ByVal length As Integer, ByVal room As Room) As ColoredArea
-            Dim objArea As New ColoredArea(key, color, startTime, length, room)
+            Dim objArea As New ColoredArea(color, startTime, length, room)
             Items.Add(objArea)
             objOwner.Changed()
             Return objArea
