@@ -8,6 +8,9 @@ Public Class UpdateToolTests
         Dim objStart As New ProcessStartInfo("mono", """" & GetType(frmMain).Assembly.Location & """")
         objStart.WorkingDirectory = strFolder
         objStart.UseShellExecute = False
+        ' Under Mono, an X display first opened after a Process.Start is sometimes reset by the X
+        ' server; open it before, as the Salon program does before its single-instance check.
+        Dim objContext As New System.Windows.Forms.WindowsFormsSynchronizationContext
         Using objProcess As Process = Process.Start(objStart)
             Assert.True(objProcess.WaitForExit(600000), "the tool did not exit on its own")
             Assert.Equal(0, objProcess.ExitCode)

@@ -29,6 +29,9 @@ Public MustInherit Class SalonTest
         Dim objStart As New ProcessStartInfo("mono", """" & Path.Combine(strRoot, "001_ElreTro/src/bin/Debug/net48/ElreTro.exe") & """")
         objStart.WorkingDirectory = strFolder
         objStart.UseShellExecute = False
+        ' Under Mono, an X display first opened after a Process.Start is sometimes reset by the X
+        ' server; open it before, as the program does before its single-instance check.
+        Dim objContext As New WindowsFormsSynchronizationContext
         Using objProcess As Process = Process.Start(objStart)
             objProcess.WaitForExit()
         End Using
