@@ -7,7 +7,7 @@ Namespace My
         'open the X display and the program ends before the splash. Creating the synchronization
         'context here, before Run, opens the display first.
         Shared Sub New()
-            Dim context As New System.Windows.Forms.WindowsFormsSynchronizationContext
+            Dim objContext As New System.Windows.Forms.WindowsFormsSynchronizationContext
         End Sub
 
     End Class
