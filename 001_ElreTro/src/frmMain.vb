@@ -326,6 +326,7 @@ Public Class frmMain
             MyConndb.Close()
 
         Catch ex As Exception
+            If MyConndb IsNot Nothing Then MyConndb.Close()
             ValidDBConnection = False
         End Try
 

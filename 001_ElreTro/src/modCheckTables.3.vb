@@ -126,7 +126,7 @@ Partial Module modCheckTables
             NumericField(CstrTableName, "CustomerID")
             TextField(CstrTableName, "CustomerName", 50)
             NumericField(CstrTableName, "EmployeeID")
-            BooleanField(CstrTableName, "ServiceID")
+            NumericField(CstrTableName, "ServiceID")
             TextField(CstrTableName, "AppID", 20)
 
         Catch ex As Exception
@@ -192,7 +192,7 @@ Partial Module modCheckTables
             DateField(CstrTableName, "SaleStartDate")
             DateField(CstrTableName, "SaleEndDate")
             DateField(CstrTableName, "DisplayOnline")
-            DateField(CstrTableName, "MinQty")
+            NumericField(CstrTableName, "MinQty")
             CurrencyField(CstrTableName, "MarkUp1Price")
             CurrencyField(CstrTableName, "MarkUp2Price")
             CurrencyField(CstrTableName, "MarkUp3Price")

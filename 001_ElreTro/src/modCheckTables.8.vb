@@ -141,6 +141,7 @@ Partial Module modCheckTables
             NumericField(tableName, "WorkdayLength")
             'Added 6/10/2012
             ChangeNumericScale(tableName, "Tax1Rate")
+            ChangeNumericScale(tableName, "Tax2Rate")
             ' Later columns are appended at the end of the list, and existing databases pick them
             ' up on the next run.
             BooleanField(tableName, "PrintReceipts")
@@ -279,7 +280,7 @@ Partial Module modCheckTables
             TextField(tableName, "BaServiceAccount", 50)
             TextField(tableName, "BaProductAccount", 50)
             TextField(tableName, "BaCustomerAccount", 50)
-            TextField(tableName, "BaMiscItemAccountt", 50)
+            TextField(tableName, "BaMiscItemAccount", 50)
         Catch Ex As Exception
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name()
             LogError("modCheckTables: " & strPublicProcedureName & ": " & Ex.Message & " ")

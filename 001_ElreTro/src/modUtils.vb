@@ -14,8 +14,8 @@ Module modUtils
     ''' so the caller never sees it.
     ''' </summary>
     Sub CreateTable(ByVal TableName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -30,6 +30,7 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             ' Inside the catch this returns the enclosing routine's name, and the shared variable
             ' keeps it after LogError returns.
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
@@ -39,8 +40,8 @@ Module modUtils
     End Sub
 
     Sub NumericField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -53,14 +54,15 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub NumericDecimalField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -73,14 +75,15 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub CurrencyField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -88,16 +91,18 @@ Module modUtils
             CmdString = "ALTER TABLE " & TableName & " ADD " & FieldName & " money"
             Cm2 = New SqlCeCommand(CmdString, Cn2)
             Cm2.ExecuteNonQuery()
+            Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub TextField(ByVal TableName As String, ByVal FieldName As String, Optional ByVal FieldLength As Integer = 50)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -109,14 +114,15 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub BooleanField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -127,14 +133,15 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub DateField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -145,14 +152,15 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
 
     Sub MemoField(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -164,6 +172,7 @@ Module modUtils
             Cn2.Close()
 
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -174,8 +183,8 @@ Module modUtils
     ''' Stored values need at most 13 whole digits to fit.
     ''' </summary>
     Sub ChangeNumericScale(ByVal TableName As String, ByVal FieldName As String)
+        Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim Cn2 As New SqlCeConnection(strPublicConnectionString)
             Dim Cm2 As SqlCeCommand
             Dim CmdString As String
 
@@ -185,6 +194,7 @@ Module modUtils
             Cm2.ExecuteNonQuery()
             Cn2.Close()
         Catch ex As Exception
+            Cn2.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtils: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try

@@ -29,6 +29,8 @@ Public Class UpdateToolTests
         Assert.Contains("EmployeesMain.NotebookSortOrderAp NUMERIC", lstSchema)
         Assert.Contains("SettingsAp.FirstDayOfWeek NVarChar(50)", lstSchema)
         Assert.Contains("BaAppointmentsOnline.Comments NTEXT", lstSchema)
+        Assert.Contains("WaitingListInService.ServiceID NUMERIC", lstSchema)
+        Assert.Contains("ItemsMain.MinQty NUMERIC", lstSchema)
         Dim intFirstRunLines As Integer = File.ReadAllLines(strLog).Length
 
         ' New rows are numbered 1, 2, ...
