@@ -114,6 +114,7 @@ Public Class frmApptsEdit
         ' copy.
         PublicDropTable("tmpApptServices" & strPublicLoginID)
         CreateTable()
+        PopulateServices()
         Call Populate2() 'populate services, but don't list the ones from the exclusions list
     End Sub
 #End Region
@@ -121,8 +122,8 @@ Public Class frmApptsEdit
 
     Private Sub CreateTable()
         'This is needed when clicking on the new button and a new item was added via the quick add window
+        Dim conn As New SqlServerCe.SqlCeConnection(strPublicConnectionString)
         Try
-            Dim conn As New SqlServerCe.SqlCeConnection(strPublicConnectionString)
             conn.Open()
             Dim strSQL As String
             strSQL = "CREATE TABLE tmpApptServices" & strPublicLoginID & " ("
@@ -131,7 +132,9 @@ Public Class frmApptsEdit
             strSQL += ")"
             Dim cmd As New SqlServerCe.SqlCeCommand(strSQL, conn)
             cmd.ExecuteNonQuery()
+            conn.Close()
         Catch ex As Exception
+            conn.Close()
             strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
             LogError("modUtils:" & strPublicProcedureName & ": " & ex.Message & " ")
         End Try

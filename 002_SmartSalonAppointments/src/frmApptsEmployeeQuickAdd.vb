@@ -28,10 +28,11 @@ Public Class frmApptsEmployeeQuickAdd
         'must first check validations boolean before saving
         Validations()
 
-        ' On failure the dialog stays open so the names can be corrected.
+        ' On failure, of the check or of the save, the dialog stays open so the names can be
+        ' corrected.
         If booPassValidations = True Then
             WriteData()
-            Me.Close()
+            If booPassValidations = True Then Me.Close()
         Else
             'do nothing
         End If
@@ -51,8 +52,8 @@ Public Class frmApptsEmployeeQuickAdd
     Private Sub WriteData()
         'we need to write the AppID in the row so it can be ID'd later
 
+        Dim cn As New System.Data.SqlServerCe.SqlCeConnection(strPublicConnectionString)
         Try
-            Dim cn As New System.Data.SqlServerCe.SqlCeConnection(strPublicConnectionString)
             Dim cmd As System.Data.SqlServerCe.SqlCeCommand
             cn.Open()
 
@@ -105,12 +106,15 @@ Public Class frmApptsEmployeeQuickAdd
             ' FullName is first and last joined by one space, e.g. "Ann" and "Lee" give "Ann Lee".
             cmd.Parameters.AddWithValue("@FullName", txtFirstName.Text & " " & txtLastName.Text)
             cmd.ExecuteNonQuery()
+            cn.Close()
             PauseTime(1)
         Catch ex As Exception
-            ' Errors are only logged. The caller still closes the dialog and the sort order is
-            ' still refreshed.
+            ' The error is shown and the dialog stays open; the sort order is still refreshed.
+            cn.Close()
+            booPassValidations = False
             strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name()
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            MsgBox(ex.Message)
         End Try
         'update the sort order here
         UpdateEmployeeSortOrder()

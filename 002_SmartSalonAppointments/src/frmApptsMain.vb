@@ -106,10 +106,10 @@ Public Class frmApptsMain
 
         If Me.strViewType = "DayView" Then
 
+            Dim objConn As SqlCeConnection
             Try
 
 
-                Dim objConn As SqlCeConnection
                 Dim objCmd As SqlCeCommand
                 Dim objDR As SqlCeDataReader
                 Dim sql As String
@@ -163,6 +163,7 @@ Public Class frmApptsMain
                 objConn.Close()
 
             Catch ex As Exception
+                If objConn IsNot Nothing Then objConn.Close()
                 modPublicVars.strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
                 Call modUtils.LogError(Me.Name.ToString & ":" & modPublicVars.strPublicProcedureName & ": " & ex.Message & " ")
             End Try
@@ -172,10 +173,10 @@ Public Class frmApptsMain
             ' dtPublicApptEndDate, so GetWeekMonthViewDates is called before they are read.
             Call modUtilsAppts.GetWeekMonthViewDates(Me.dtStartDate, Me.strViewType)
 
+            Dim objConn As SqlCeConnection
             Try
 
 
-                Dim objConn As SqlCeConnection
                 Dim objCmd As SqlCeCommand
                 Dim objDR As SqlCeDataReader
                 Dim sql As String
@@ -221,6 +222,7 @@ Public Class frmApptsMain
                 objConn.Close()
 
             Catch ex As Exception
+                If objConn IsNot Nothing Then objConn.Close()
                 modPublicVars.strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
                 Call modUtils.LogError(Me.Name.ToString & ":" & modPublicVars.strPublicProcedureName & ": " & ex.Message & " ")
             End Try
@@ -235,7 +237,7 @@ Public Class frmApptsMain
     ''' <summary>
     ''' Rebuilds the employee columns for the current day. Only employees flagged in
     ''' IncludeInApptNotebook&lt;initials&gt; whose AppID contains strPublicAppID are listed, in
-    ''' LastName order.
+    ''' NotebookSortOrder&lt;initials&gt; order, the order GetEmployeeSortIndex places bookings by.
     ''' </summary>
     Private Sub LoadRooms()
         Me.intRoomIndex = 0
@@ -247,7 +249,7 @@ Public Class frmApptsMain
             Dim objCmd As SqlCeCommand
             Dim objDR As SqlCeDataReader
             Dim sql As String
-            sql = "select * from EmployeesMain where AppID LIKE @AppID and IncludeInApptNotebook" & modPublicVars.strPublicAppInitials & "=1 order by LastName"
+            sql = "select * from EmployeesMain where AppID LIKE @AppID and IncludeInApptNotebook" & modPublicVars.strPublicAppInitials & "=1 order by NotebookSortOrder" & modPublicVars.strPublicAppInitials
             objConn = New SqlCeConnection(modPublicVars.strPublicConnectionString)
             objConn.Open()
             objCmd = New SqlCeCommand(sql, objConn)
@@ -274,7 +276,7 @@ Public Class frmApptsMain
                         Me.intRoomIndex = Me.intRoomIndex + 1
                     ElseIf Me.strDayName = "Tuesday" Then
                         Me.booEmployeesWorkingToday = True
-                        Me.Schedule1.RoomCollection.Add(objDR("NotebookSortOrder" & modPublicVars.strPublicAppInitials) + 1, "" & objDR("FullName"))
+                        Me.Schedule1.RoomCollection.Add((Me.intRoomIndex + 1), "" & objDR("FullName"))
                         Me.intRoomIndex = Me.intRoomIndex + 1
                     ElseIf Me.strDayName = "Wednesday" Then
                         Me.booEmployeesWorkingToday = True
@@ -296,7 +298,7 @@ Public Class frmApptsMain
 
                 Loop
             Else
-                ' Column keys run 1, 2, 3 and so on, in LastName order.
+                ' Column keys run 1, 2, 3 and so on, in NotebookSortOrder order.
                 Do While objDR.Read
                     Me.Schedule1.RoomCollection.Add((Me.intRoomIndex + 1), "" & objDR("FullName"))
                     Me.intRoomIndex = Me.intRoomIndex + 1
@@ -655,7 +657,7 @@ Public Class frmApptsMain
 
             Do While objDR.Read
                 objRoomItem = Me.Schedule1.RoomCollection.Item(Me.GetEmployeeSortIndex(objDR("FullName")))
-                intDuration = DateDiff(DateInterval.Minute, dtFinish, DateAdd("h", 15, objDR("StartTime")))
+                intDuration = DateDiff(DateInterval.Minute, CDate(objDR("EndTime")), dtFinish)
                 Me.Schedule1.ColoredAreaCollection.Add(Me.intColoredAreaCollection, System.Drawing.Color.LightGray, CDate(objDR("EndTime")), intDuration, objRoomItem)
                 Me.intColoredAreaCollection = Me.intColoredAreaCollection + 1
             Loop
@@ -780,11 +782,13 @@ Public Class frmApptsMain
             sSql = sSql & "AppointmentID= @AppointmentID,"
             sSql = sSql & "ServiceID= @ServiceID,"
             sSql = sSql & "ServiceName= @ServiceName"
+            sSql = sSql & " where ID=@ID"
 
             cmdAdd = New SqlCeCommand(sSql, dbConn)
             cmdAdd.Parameters.AddWithValue("@AppointmentID", CStr(AppointmentID))
             cmdAdd.Parameters.AddWithValue("@ServiceID", CStr(ServiceID))
             cmdAdd.Parameters.AddWithValue("@ServiceName", "" & ServiceName)
+            cmdAdd.Parameters.AddWithValue("@ID", intID)
 
             ' execute the command against the object.
             cmdAdd.ExecuteNonQuery()
@@ -1089,6 +1093,7 @@ Public Class frmApptsMain
 
             ' execute the command against the object.
             cmdAdd.ExecuteNonQuery()
+            dbConn.Close()
 
             Call modUtils.PauseTime(1)
 
@@ -1210,6 +1215,7 @@ Public Class frmApptsMain
 
             ' execute the command against the object.
             cmdAdd.ExecuteNonQuery()
+            dbConn.Close()
 
 
         Catch ex As Exception
@@ -1305,11 +1311,11 @@ Public Class frmApptsMain
                         intSentReminderEmail = 0
                     End If
                     Me.intServiceCategory1ID = objDR("ServiceCategoryID")
-                    intService1ID = objDR("Service1ID")
-                    intService2ID = objDR("Service2ID")
-                    intService3ID = objDR("Service3ID")
-                    intService4ID = objDR("Service4ID")
-                    intService5ID = objDR("Service5ID")
+                    intService1ID = Val("" & objDR("Service1ID"))
+                    intService2ID = Val("" & objDR("Service2ID"))
+                    intService3ID = Val("" & objDR("Service3ID"))
+                    intService4ID = Val("" & objDR("Service4ID"))
+                    intService5ID = Val("" & objDR("Service5ID"))
                     strService1Name = "" & objDR("Service1Name")
                     strService2Name = "" & objDR("Service2Name")
                     strService3Name = "" & objDR("Service3Name")
@@ -1341,7 +1347,7 @@ Public Class frmApptsMain
                     Else
                         intCustomerInService = 0
                     End If
-                    intWaitingListID = objDR("WaitingListID")
+                    intWaitingListID = Val("" & objDR("WaitingListID"))
 
 
                 End If
@@ -1361,12 +1367,12 @@ Public Class frmApptsMain
             ' service, e.g. "10:30 AM" followed by name and service.
             strServiceDescriptionDisplay = Me.dtStartTime.ToString("t") & " " & strCellContents & " " & strService1Name
 
-            ' If this insert throws, the outer Catch swallows it and the delete below never runs,
-            ' so the original row stays active.
-            modUtilsAppts.InsertApptRecord(True, Me.dtStartDate, Me.dtStartTime, Me.intCustomerID, strCellContents, Me.strRoomMoveTo, Me.intEmployeeID, Me.strMovePhone, strCellColor, _
+            ' When the copy cannot be written, the delete below is skipped, so the original row
+            ' stays active.
+            If Not modUtilsAppts.InsertApptRecord(True, Me.dtStartDate, Me.dtStartTime, Me.intCustomerID, strCellContents, Me.strRoomMoveTo, Me.intEmployeeID, Me.strMovePhone, strCellColor, _
                 Me.intLength, intCustomerArrived, strApptType, intDeleted, intSentReminderEmail, Me.strRefID, Me.intServiceCategory1ID, Me.dtStartDate, intService1ID, _
                 strService1Name, intService2ID, strService2Name, intService3ID, strService3Name, intService4ID, strService4Name, intService5ID, strService5Name, _
-                intTicketed, intNoShow, intCheckedOut, intCustomerInService, intWaitingListID, strServiceDescriptionDisplay)
+                intTicketed, intNoShow, intCheckedOut, intCustomerInService, intWaitingListID, strServiceDescriptionDisplay) Then Exit Try
 
             Try
 
@@ -1388,7 +1394,12 @@ Public Class frmApptsMain
 
             End Try
         Catch ex As Exception
+            modPublicVars.strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod.Name
+            Call modUtils.LogError(Me.Name.ToString & ": " & modPublicVars.strPublicProcedureName & ": " & ex.Message & " ")
         End Try
+        ' Reloaded so that each booking on the grid carries its row's RefID: a moved booking the
+        ' copy's, and one whose move failed its old place.
+        Call Me.RefreshGrid()
     End Sub
 
     ''' <summary>

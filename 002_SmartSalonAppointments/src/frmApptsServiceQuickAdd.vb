@@ -22,9 +22,10 @@ Public Class frmApptsServiceQuickAdd
     Private Sub btnSaveAndClose_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveAndClose.Click
         Validations()
         If booPassValidations = True Then
-            ' WriteData catches and only logs its own errors, so the list refresh and close below
-            ' run whether or not the row was saved.
+            ' WriteData shows its own error and clears booPassValidations when the row was not
+            ' saved; the dialog then stays open with the entry.
             WriteData()
+            If booPassValidations = False Then Exit Sub
             PauseTime(2)
             frmApptsEdit.PopulateServices()
             ClearFields()
@@ -49,8 +50,8 @@ Public Class frmApptsServiceQuickAdd
         End If
     End Sub
     Private Sub WriteData()
+        Dim objConnection As New SqlServerCe.SqlCeConnection(strPublicConnectionString)
         Try
-            Dim objConnection As New SqlServerCe.SqlCeConnection(strPublicConnectionString)
             objConnection.Open()
             Dim objCommand As SqlServerCe.SqlCeCommand
 
@@ -75,10 +76,14 @@ Public Class frmApptsServiceQuickAdd
             objCommand.Parameters.AddWithValue("@ItemCode", txtItemCode.Text)
             objCommand.Parameters.AddWithValue("@ItemName", txtItemName.Text)
             objCommand.ExecuteNonQuery()
+            objConnection.Close()
 
         Catch ex As Exception
+            objConnection.Close()
+            booPassValidations = False
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            MsgBox(ex.Message)
         End Try
 
     End Sub

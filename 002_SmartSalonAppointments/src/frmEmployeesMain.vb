@@ -53,9 +53,9 @@ Public Class frmEmployeesMain
 
         ListBox1.Items.Clear()
 
+        Dim con As SqlCeConnection
         Try
             Dim strSQL As String
-            Dim con As SqlCeConnection
             Dim cmd As SqlCeCommand
             Dim dr2 As SqlCeDataReader
 
@@ -76,6 +76,7 @@ Public Class frmEmployeesMain
             con.Close()
 
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
 
         End Try
@@ -139,11 +140,13 @@ Public Class frmEmployeesMain
             cmd.Parameters.AddWithValue("@FullName", "*" & strPublicLoginID)
             cmd.Parameters.AddWithValue("@AppID", "%" & strPublicAppID & "%")
             cmd.ExecuteNonQuery()
+            con.Close()
 
             PauseTime(0)
             FillListBox()
 
         Catch ex As Exception
+            con.Close()
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
 
         End Try
@@ -202,9 +205,9 @@ Public Class frmEmployeesMain
     End Sub
 
     Private Sub DeleteEmployee()
+        Dim con As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
             Dim strSQL As String
-            Dim con As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             Dim cmd As SqlCeCommand
             strSQL = "DELETE FROM EmployeesMain where ID=@ID"
             cmd = New SqlCeCommand(strSQL, con)
@@ -218,6 +221,7 @@ Public Class frmEmployeesMain
             FillListBox()
 
         Catch ex As Exception
+            con.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
 
@@ -233,9 +237,9 @@ Public Class frmEmployeesMain
         Me.cmbFind.Items.Clear()
 
 
+        Dim con As SqlCeConnection
         Try
             Dim strSQL As String
-            Dim con As SqlCeConnection
             Dim cmd As SqlCeCommand
             Dim dr2 As SqlCeDataReader
 
@@ -254,6 +258,7 @@ Public Class frmEmployeesMain
             con.Close()
 
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
 
         End Try
@@ -268,9 +273,9 @@ Public Class frmEmployeesMain
     Public Sub FillListBoxFind()
         ListBox1.Items.Clear()
 
+        Dim con As SqlCeConnection
         Try
             Dim strSQL As String
-            Dim con As SqlCeConnection
             Dim cmd As SqlCeCommand
             Dim dr2 As SqlCeDataReader
 
@@ -292,6 +297,7 @@ Public Class frmEmployeesMain
             con.Close()
 
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
 
         End Try

@@ -91,9 +91,8 @@ Public Class frmServiceCategoriesMod
         End Try
     End Sub
     Private Sub btnChooseNewColor_Click(sender As Object, e As EventArgs) Handles btnChooseNewColor.Click
-        ' The dialog result is not checked; after Cancel, ColorDialog1.Color keeps its last value
-        ' and that value is applied.
-        ColorDialog1.ShowDialog()
+        ' Cancel keeps the colour as it was.
+        If ColorDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' ToArgb gives a signed ARGB value; opaque colors come out negative, e.g. opaque red is
         ' &HFFFF0000 = -16711680 + ... = -65536, and FromArgb(-65536) turns it back into red.
         intColor = ColorDialog1.Color.ToArgb
@@ -129,6 +128,8 @@ Public Class frmServiceCategoriesMod
                 dr = cmmd.ExecuteReader()
                 ' Any existing row with this exact name under a matching AppID blocks the add.
                 If dr.Read() Then
+                    dr.Close()
+                    cn.Close()
                     booPassValidations = False
                     MsgBox("Invalid category.")
                     Exit Sub
@@ -163,6 +164,7 @@ Public Class frmServiceCategoriesMod
             cmmd.Parameters.AddWithValue("@CategoryName", txtCategoryName.Text)
             cmmd.Parameters.AddWithValue("@AppID", "" & WriteAppID("ServiceCategoriesMain", intCategoryID))
             cmmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
             LogError(strPublicProcedureName & ": " & ex.Message & " ")
@@ -188,6 +190,7 @@ Public Class frmServiceCategoriesMod
             cmmd = New SqlCeCommand(strSQL, cn)
             cmmd.Parameters.AddWithValue("@AppID", "%" & strPublicAppID & "%")
             cmmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
@@ -207,6 +210,7 @@ Public Class frmServiceCategoriesMod
             strSQL &= "where ServiceCategoryID=" & intCategoryID
             cmmd = New SqlCeCommand(strSQL, cn)
             cmmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")

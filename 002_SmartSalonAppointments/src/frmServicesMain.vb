@@ -24,9 +24,9 @@ Public Class frmServicesMain
     End Sub
     Sub FillListBox()
         ListBox1.Items.Clear()
+        Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
             strSQL = "select ID, ItemName from ItemsMain" & strPublicAppInitials & " where ItemType=@ItemType order by ItemName"
-            Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             Dim objDataReader As SqlCeDataReader
             objConnection.Open()
             Dim objCommand As SqlCeCommand = New SqlCeCommand(strSQL, objConnection)
@@ -41,6 +41,7 @@ Public Class frmServicesMain
             objDataReader.Close()
             objConnection.Close()
         Catch ex As Exception
+            objConnection.Close()
             ' strPublicProcedureName is not set in this method, so the log shows whichever
             ' procedure last set it.
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
@@ -116,9 +117,9 @@ Public Class frmServicesMain
         FillListBox()
     End Sub
     Private Sub DeleteItem()
+        Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
             Dim strSQL As String
-            Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             ' intItemID is an Integer, so only its digits enter the statement.
             strSQL = "DELETE from ItemsMain" & strPublicAppInitials & " where ID=" & intItemID
             Dim objCommand = New SqlCeCommand(strSQL, objConnection)
@@ -128,6 +129,7 @@ Public Class frmServicesMain
             PauseTime(0)
             FillListBox()
         Catch ex As Exception
+            objConnection.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -141,9 +143,9 @@ Public Class frmServicesMain
     Private Sub PopulateCombos()
         cmbFind.Items.Clear()
         Dim strSQL As String
+        Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
             strSQL = "select ID, ItemName from ItemsMain" & strPublicAppInitials & " where ItemType=@ItemType order by ItemName"
-            Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             Dim objDataReader As SqlCeDataReader
             objConnection.Open()
             Dim objCommand As SqlCeCommand = New SqlCeCommand(strSQL, objConnection)
@@ -155,6 +157,7 @@ Public Class frmServicesMain
             objDataReader.Close()
             objConnection.Close()
         Catch ex As Exception
+            objConnection.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -169,11 +172,11 @@ Public Class frmServicesMain
 
     Private Sub FillListBoxFind()
         ListBox1.Items.Clear()
+        Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
             ' Matches the typed text anywhere in the name, with no ordering; an empty box gives
             ' "%%" and lists every item of the type, and any % or _ typed acts as a wildcard.
             strSQL = "select ID, ItemName from ItemsMain" & strPublicAppInitials & " where ItemName like @Find and ItemType=@ItemType"
-            Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             Dim objDataReader As SqlCeDataReader
             objConnection.Open()
             Dim objCommand As SqlCeCommand = New SqlCeCommand(strSQL, objConnection)
@@ -186,6 +189,7 @@ Public Class frmServicesMain
             objDataReader.Close()
             objConnection.Close()
         Catch ex As Exception
+            objConnection.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
             LogError(Me.Name.ToString() & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try

@@ -44,11 +44,11 @@ Public Class frmServicesMod
         End If
     End Sub
     Private Sub ReadData()
+        'Create the SQl Compact Edition database connection
+        Dim cn As New SqlCeConnection(strPublicConnectionString)
         Try
             'Read data from the database
             strSQL = "SELECT * from ItemsMain" & strPublicAppInitials & " where ID=" & intItemID
-            'Create the SQl Compact Edition database connection
-            Dim cn As New SqlCeConnection(strPublicConnectionString)
             cn.Open()
             'Create SQL Compact Edition command object, set strSQL as the command
             Dim cmd As New SqlCeCommand(strSQL, cn)
@@ -56,8 +56,8 @@ Public Class frmServicesMod
             Dim dr As SqlCeDataReader = cmd.ExecuteReader
             'Display the record's data on the form
             If dr.Read Then
-                ' A null in ItemCode, ItemName or Notes throws here. The Catch logs it, and the
-                ' fields after it stay unfilled.
+                ' A null in ItemCode, ItemName or Notes throws here. The Catch closes the connection
+                ' and logs it, and the fields after it stay unfilled.
                 txtItemCode.Text = dr("ItemCode")
                 ' Only a non-null CategoryID is looked up by name; otherwise the combo keeps the
                 ' blank set by ClearFields.
@@ -75,6 +75,7 @@ Public Class frmServicesMod
             dr.Close()
             cn.Close()
         Catch ex As Exception
+            cn.Close()
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
@@ -105,9 +106,13 @@ Public Class frmServicesMod
             cmd.Parameters.AddWithValue("@ItemName", txtItemName.Text)
             cmd.Parameters.AddWithValue("@Notes", txtNotes.Text)
             cmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
+            cn.Close()
+            booPassValidations = False
             strPublicProcedureName = Reflection.MethodBase.GetCurrentMethod.Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -116,8 +121,10 @@ Public Class frmServicesMod
     Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Validations()
         ' WriteData only runs when both the category check and the duration check have passed.
+        ' A failed save clears booPassValidations, and the form stays open with the entry.
         If booPassValidations = True Then
             WriteData()
+            If booPassValidations = False Then Exit Sub
             ClearFields()
             'Refresh the list in the main form
             frmServicesMain.FillListBox()
@@ -150,8 +157,9 @@ Public Class frmServicesMod
                 'Create a SQL Compact Edition data reader object to hold data from SQL Compact Edition database
                 Dim dr As SqlCeDataReader = cmd.ExecuteReader
                 'Check that the category exists
-                cmbCategory.Items.Clear()
                 If dr.Read() = False Then
+                    dr.Close()
+                    cn.Close()
                     booPassValidations = False
                     MsgBox("Invalid Category.  Please choose from the list of categories.", MsgBoxStyle.Information)
                     Exit Sub

@@ -81,6 +81,7 @@ Public Class frmSettingsMain
             dr.Close()
             cn.Close()
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name()
             LogError(Me.Name.ToString + ": " + strPublicProcedureName + ": " + ex.Message + " ")
         End Try
@@ -117,6 +118,7 @@ Public Class frmSettingsMain
             dr.Close()
             cn.Close()
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name()
             LogError(Me.Name.ToString + ": " + strPublicProcedureName + ": " + ex.Message + " ")
         End Try
@@ -147,12 +149,11 @@ Public Class frmSettingsMain
             If cmbWorkdayStartTime.Text.Trim <> "" Then
                 strStartTime = cmbWorkdayStartTime.Text
                 Dim dt As Date
-                ' Text that CDate cannot parse throws here, and the whole SettingsMain update is
-                ' skipped.
+                ' Validations has already refused text that CDate cannot parse.
                 dt = CDate(cmbWorkdayStartTime.Text)
                 ' The end time is the start plus the length. For example, 9:00 AM plus 8 gives
-                ' 5:00 PM, and 8:00 PM plus 8 wraps to 4:00 AM.
-                strEndTime = dt.AddHours(Val(cmbWorkdayLength.Text))
+                ' 5:00 PM, and 8:00 PM plus 8 wraps to 4:00 AM; only the time is kept.
+                strEndTime = dt.AddHours(Val(cmbWorkdayLength.Text)).ToLongTimeString
             End If
 
             cn = New SqlCeConnection(strPublicConnectionString)
@@ -180,10 +181,12 @@ Public Class frmSettingsMain
             cmd.Parameters.AddWithValue("@PostalCode", txtPostalCode.Text)
             cmd.Parameters.AddWithValue("@Phone", txtPhone.Text)
             cmd.Parameters.AddWithValue("@Fax", txtFax.Text)
-            cmd.Parameters.AddWithValue("@WorkdayStartTime", cmbWorkdayStartTime.Text)
+            cmd.Parameters.AddWithValue("@WorkdayStartTime", strStartTime)
             cmd.Parameters.AddWithValue("@WorkdayEndTime", strEndTime)
             cmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             LogError(Me.Name.ToString + ": " + strPublicProcedureName + ": " + ex.Message + " ")
         End Try
 
@@ -198,11 +201,15 @@ Public Class frmSettingsMain
             strSQL = strSQL & "GradientBackground=" & chkGradientBackground.CheckState & ","
             strSQL = strSQL & "AutoSizeColumns=" & chkAutoSizeColumns.CheckState & ","
             strSQL = strSQL & "UseEmployeeSchedule=" & chkUseEmployeeSchedule.CheckState & ","
+            strSQL = strSQL & "FirstDayOfWeek=@FirstDayOfWeek,"
             strSQL = strSQL & "TimeOffColor=" & intTimeOffColor & ""
 
             cmd = New SqlCeCommand(strSQL, cn)
+            cmd.Parameters.AddWithValue("@FirstDayOfWeek", cmbFirstDayOfWeek.Text)
             cmd.ExecuteNonQuery()
+            cn.Close()
         Catch ex As Exception
+            cn.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name()
             LogError(Me.Name.ToString + ": " + strPublicProcedureName + ": " + ex.Message + " ")
         End Try
@@ -236,8 +243,7 @@ Public Class frmSettingsMain
 
         Validations()
 
-        ' Validations always sets this to True, so saving is never blocked. A length below 1 is
-        ' replaced instead.
+        ' A start time that is not a time blocks the save. A length below 1 is replaced instead.
         If booPassValidations = False Then Exit Sub
 
         WriteData()
@@ -250,6 +256,10 @@ Public Class frmSettingsMain
         booPassValidations = True
 
         If Val(cmbWorkdayLength.Text) < 1 Then cmbWorkdayLength.Text = "8"
+        If cmbWorkdayStartTime.Text.Trim <> "" And Not IsDate(cmbWorkdayStartTime.Text) Then
+            booPassValidations = False
+            MsgBox("Invalid Workday Start Time.")
+        End If
 
     End Sub
 

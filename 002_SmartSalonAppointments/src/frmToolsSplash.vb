@@ -175,8 +175,8 @@ Public Class frmToolsSplash
     ''' next start tries again.
     ''' </summary>
     Private Sub InitializeSettings()
+        Dim cn As New SqlCeConnection
         Try
-            Dim cn As New SqlCeConnection
             Dim cm As New SqlCeCommand
             Dim strSQL As String
 
@@ -220,8 +220,10 @@ Public Class frmToolsSplash
 
             cm = New SqlCeCommand(strSQL, cn)
             cm.ExecuteNonQuery()
+            cn.Close()
 
         Catch ex As Exception
+            cn.Close()
             ' Overwrites the shared procedure name so the log entry names this method.
             strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod().Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
@@ -234,8 +236,8 @@ Public Class frmToolsSplash
     ''' next start.
     ''' </summary>
     Private Sub InitializeSettingsAp()
+        Dim cn As New SqlCeConnection
         Try
-            Dim cn As New SqlCeConnection
             Dim cm As New SqlCeCommand
             Dim strSQL As String
 
@@ -261,8 +263,10 @@ Public Class frmToolsSplash
 
             cm = New SqlCeCommand(strSQL, cn)
             cm.ExecuteNonQuery()
+            cn.Close()
 
         Catch ex As Exception
+            cn.Close()
             strPublicProcedureName = System.Reflection.MethodBase.GetCurrentMethod().Name
             LogError(Me.Name.ToString & ": " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try

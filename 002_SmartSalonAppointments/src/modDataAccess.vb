@@ -8,9 +8,9 @@ Module modDataAccess
     ''' </summary>
     Sub RunSQL(ByVal SQL As String, ByVal ProcedureName As String)
 
+        Dim Connection As New SqlCeConnection
         Try
             Dim Command As SqlCeCommand
-            Dim Connection As New SqlCeConnection
             Command = New SqlCeCommand
 
             Connection = New SqlCeConnection(strPublicConnectionString)
@@ -20,8 +20,10 @@ Module modDataAccess
             Connection.Close()
 
         Catch ex As Exception
-            ' Failures are logged, not rethrown, so callers never learn the command failed.
+            ' Failures are logged and shown to the user, not rethrown.
+            Connection.Close()
             LogError(ProcedureName & ": " & ex.Message & " ")
+            MsgBox(ex.Message)
         End Try
 
     End Sub

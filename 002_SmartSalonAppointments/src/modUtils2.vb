@@ -162,6 +162,8 @@ Module modUtils2
             SourceImage.Dispose()
             TargetImage.Dispose()
         Catch ex As Exception
+            If SourceImage IsNot Nothing Then SourceImage.Dispose()
+            If TargetImage IsNot Nothing Then TargetImage.Dispose()
         End Try
 
     End Sub

@@ -27,9 +27,10 @@ Module modUtilsAppts
     ''' <summary>
     ''' Writes one appointment row to &lt;initials&gt;AppointmentsMain. Moved, EmployeeID and
     ''' DateAdded have no column there and are not stored. StartDate is stored as a date, which
-    ''' the book's queries with the date as text find.
+    ''' the book's queries with the date as text find. Returns False, after logging the error, when
+    ''' the row could not be written.
     ''' </summary>
-    Sub InsertApptRecord(ByVal Moved As Boolean, ByVal StartDate As Object, ByVal StartTime As Date, ByVal CustomerID As Integer, _
+    Function InsertApptRecord(ByVal Moved As Boolean, ByVal StartDate As Object, ByVal StartTime As Date, ByVal CustomerID As Integer, _
         ByVal CustomerName As String, ByVal EmployeeName As String, ByVal EmployeeID As Integer, ByVal Phone As String, _
         ByVal CellColor As Object, ByVal Length As Integer, ByVal CustomerArrived As Integer, ByVal ApptType As String, _
         ByVal Deleted As Integer, ByVal SentReminderEmail As Integer, ByVal RefID As String, ByVal ServiceCategoryID As Integer, _
@@ -37,8 +38,9 @@ Module modUtilsAppts
         ByVal Service2Name As String, ByVal Service3ID As Integer, ByVal Service3Name As String, ByVal Service4ID As Integer, _
         ByVal Service4Name As String, ByVal Service5ID As Integer, ByVal Service5Name As String, ByVal Ticketed As Integer, _
         ByVal NoShow As Integer, ByVal CheckedOut As Integer, ByVal CustomerInService As Integer, ByVal WaitingListID As Integer, _
-        ByVal ServiceDescription As String)
+        ByVal ServiceDescription As String) As Boolean
 
+        Dim cn As New SqlCeConnection(strPublicConnectionString)
         Try
             Dim arrColumns() As String = {"StartDate", "StartTime", "CustomerID", "CustomerName", "EmployeeName", "Phone", _
                 "CellColor", "Length", "CustomerArrived", "ApptType", "Deleted", "SentReminderEmail", "RefID", _
@@ -51,7 +53,6 @@ Module modUtilsAppts
                 Service4ID, Service4Name, Service5ID, Service5Name, Ticketed, NoShow, CheckedOut, _
                 CustomerInService, WaitingListID, ServiceDescription}
 
-            Dim cn As New SqlCeConnection(strPublicConnectionString)
             cn.Open()
             Dim cmd As New SqlCeCommand("insert into " & strPublicAppInitials & "AppointmentsMain (" & String.Join(", ", arrColumns) & _
                 ") values (@" & String.Join(", @", arrColumns) & ")", cn)
@@ -60,10 +61,13 @@ Module modUtilsAppts
             Next
             cmd.ExecuteNonQuery()
             cn.Close()
+            Return True
         Catch ex As Exception
+            cn.Close()
             strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod().Name
             LogError("modUtilsAppts: " & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
-    End Sub
+        Return False
+    End Function
 
 End Module

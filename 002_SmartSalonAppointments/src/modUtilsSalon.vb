@@ -119,7 +119,8 @@ Partial Module modUtils
 
     ''' <summary>
     ''' Numbers NotebookSortOrder&lt;initials&gt; 1, 2, 3 ... over the employees the appointment book
-    ''' shows, in its order, so that each employee's column can be found from the number.
+    ''' shows, in LastName order; the book lists its columns by this number and finds each
+    ''' employee's column from it.
     ''' </summary>
     Sub UpdateEmployeeSortOrder()
         Try

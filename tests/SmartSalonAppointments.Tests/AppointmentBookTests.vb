@@ -104,6 +104,24 @@ Public Class AppointmentBookTests
     End Sub
 
     <Fact>
+    Public Sub S3_TheColumnsFollowTheNotebookSortOrderOnEveryDay()
+        ' A sort order unlike the last names' order.
+        Execute("update EmployeesMain set NotebookSortOrderAp = 1 where FullName='Ann Lee'")
+        Execute("update EmployeesMain set NotebookSortOrderAp = 2 where FullName='Bob Cruz'")
+        objBook.RefreshGrid()
+        Assert.Equal({"Ann Lee", "Bob Cruz"}, {Schedule.RoomCollection.Item(0).ToString(), Schedule.RoomCollection.Item(1).ToString()})
+        Assert.Equal("Ann Lee", Shown(strJane).Room.ToString())
+        Assert.Equal("Bob Cruz", Shown(strKim).Room.ToString())
+
+        ' With employee schedules on, a Tuesday has a column for one with no sort order too.
+        Execute("update SettingsAp set UseEmployeeSchedule = 1")
+        Execute("update EmployeesMain set NotebookSortOrderAp = NULL where FullName='Bob Cruz'")
+        objBook.MonthCalendar1.SetDate(dtToday.AddDays((DayOfWeek.Tuesday - dtToday.DayOfWeek + 6) Mod 7 + 1))
+        Assert.Equal({"Bob Cruz", "Ann Lee"}, {Schedule.RoomCollection.Item(0).ToString(), Schedule.RoomCollection.Item(1).ToString()})
+        Assert.Empty(LogLines())
+    End Sub
+
+    <Fact>
     Public Sub S4_DoubleClickingAnEmptySlotOpensTheAddDialogAndSaveBooksIt()
         Dim ptJane As Point = PointOf(strJane)
         Dim ptSlot As New Point(ptJane.X, ptJane.Y + 120)
@@ -131,7 +149,9 @@ Public Class AppointmentBookTests
     <Fact>
     Public Sub S4_TheAddDialogRefusesWhatIsMissingAndOffersTimeOffNewServicesAndCategories()
         AnswerMessageBoxes()
+        Execute("CREATE TRIGGER Locked BEFORE UPDATE ON ItemsMainAp WHEN NEW.ItemName = 'Locked' BEGIN SELECT RAISE(ABORT, 'locked'); END")
         Dim lstCategories As New List(Of String)
+        Dim lstFailedSave As New List(Of String)
         Dim ptSlot As Point = PointOf(strJane) + New Size(0, 120)
         WhenShown(Of frmApptsEdit)(Sub(f)
                                        f.btnSaveAndClose.PerformClick()
@@ -143,6 +163,9 @@ Public Class AppointmentBookTests
 
                                        WhenShown(Of frmApptsServiceQuickAdd)(Sub(q)
                                                                                  q.txtItemCode.Text = "P1"
+                                                                                 q.txtItemName.Text = "Locked"
+                                                                                 q.btnSaveAndClose.PerformClick()
+                                                                                 lstFailedSave.AddRange({CStr(q.Visible), q.txtItemName.Text})
                                                                                  q.txtItemName.Text = "Perm"
                                                                                  q.cmbDuration.Text = "90"
                                                                                  q.btnSaveAndClose.PerformClick()
@@ -161,14 +184,15 @@ Public Class AppointmentBookTests
                                    End Sub)
         Input(Schedule, "OnMouseDoubleClick", Mouse(ptSlot.X, ptSlot.Y, 2))
 
-        Assert.Equal({"Invalid Client.", "Invalid Service 1.", "Invalid Duration."}, Messages.ToArray())
+        Assert.Equal({"Invalid Client.", "Invalid Service 1.", "Invalid Duration.", "locked"}, Messages.Select(Function(m) m.Split(":"c).Last().Trim()).ToArray())
+        Assert.Equal({"True", "Locked"}, lstFailedSave.ToArray())
         Assert.Empty(Query("select ID from ApAppointmentsMain where CustomerName='Lia Wong'"))
         Assert.Equal({"Cuts -65536"}, lstCategories.ToArray())
         Assert.Equal({"Perm", "Services", "g", 90D}, Query("select ItemName, ItemType, AppID, OnlineDuration from ItemsMainAp where ItemCode='P1'").Single())
         Dim arrTimeOff As Object() = Query("select EmployeeName, Length, CellColor, StartDate from ApAppointmentsMain where CustomerName='Time Off'").Single()
         Assert.Equal({"Ann Lee", 45D, -16744448D}, arrTimeOff.Take(3).ToArray())
         Assert.Equal(dtToday, CDate(arrTimeOff(3)))
-        Assert.Empty(LogLines())
+        Assert.Single(LogLines())
     End Sub
 
     <Fact>
@@ -178,9 +202,10 @@ Public Class AppointmentBookTests
         Dim ptKim As Point = PointOf(strKim)
         Drag(ptJane, New Point(ptKim.X, ptJane.Y + 36))
         Assert.True(CBool(Row(strJane)(4)))
-        Dim arrMoved As Object() = Query("select EmployeeName, StartTime, Deleted from ApAppointmentsMain where CustomerName='Jane Doe' and Deleted=0").Single()
+        Dim arrMoved As Object() = Query("select EmployeeName, StartTime, RefID from ApAppointmentsMain where CustomerName='Jane Doe' and Deleted=0").Single()
         Assert.Equal("Bob Cruz", arrMoved(0))
         Assert.Equal(New TimeSpan(9, 30, 0), CDate(arrMoved(1)).TimeOfDay)
+        Assert.Equal("Bob Cruz", Shown(CStr(arrMoved(2))).Room.ToString())
 
         ' Drag the bottom edge of Kim's appointment two rows down.
         Dim ptBottom As Point = PointOf(strKim)
@@ -200,6 +225,23 @@ Public Class AppointmentBookTests
         Assert.True(CBool(Row(strKim)(4)))
         Assert.Null(Shown(strKim))
         Assert.Empty(LogLines())
+    End Sub
+
+    <Fact>
+    Public Sub S5_AMoveKeepsWhatTheRowHoldsAndAMoveThatCannotBeStoredKeepsTheOriginal()
+        ' A row with no second service and no waiting list, as other programs write them.
+        Execute("update ApAppointmentsMain set Service2ID = NULL, WaitingListID = NULL, Ticketed = 1 where RefID='" & strJane & "'")
+        Dim ptJane As Point = PointOf(strJane)
+        Drag(ptJane, ptJane + New Size(0, 36))
+        Assert.Equal({"Haircut", True}, Query("select Service1Name, Ticketed from ApAppointmentsMain where CustomerName='Jane Doe' and Deleted=0").Single())
+        Assert.Empty(LogLines())
+
+        Execute("CREATE TRIGGER Full BEFORE INSERT ON ApAppointmentsMain BEGIN SELECT RAISE(ABORT, 'full'); END")
+        Dim ptKim As Point = PointOf(strKim)
+        Drag(ptKim, ptKim + New Size(0, 36))
+        Assert.False(CBool(Row(strKim)(4)))
+        Assert.Equal(ptKim, PointOf(strKim))
+        Assert.Single(LogLines())
     End Sub
 
     <Fact>

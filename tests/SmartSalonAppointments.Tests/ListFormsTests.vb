@@ -82,10 +82,32 @@ Public Class ListFormsTests
     End Sub
 
     <Fact>
+    Public Sub S7_S4_OpeningTheEmployeesAndSavingAQuickAddServiceLeaveNoConnectionOpen()
+        Dim lstHandles As New List(Of Integer)
+        For Each strName In {"Perm", "Wave"}
+            WhenShown(Of frmEmployeesMain)(Sub(list) list.btnClose.PerformClick())
+            Forms.frmMain.mnuEmployees.PerformClick()
+            Using objQuickAdd As New frmApptsServiceQuickAdd
+                WhenShown(Of frmApptsServiceQuickAdd)(Sub(q)
+                                                          q.txtItemCode.Text = strName
+                                                          q.txtItemName.Text = strName
+                                                          q.btnSaveAndClose.PerformClick()
+                                                      End Sub)
+                objQuickAdd.ShowDialog()
+            End Using
+            lstHandles.Add(OpenDatabaseHandles())
+        Next
+        Assert.Equal(lstHandles(0), lstHandles(1))
+        Assert.Equal(2, Query("select ID from ItemsMainAp where ItemName in ('Perm', 'Wave')").Count)
+    End Sub
+
+    <Fact>
     Public Sub S8_ServicesAreAddedFoundEditedAndDeletedAndBadOnesRefused()
         Execute("insert into ServiceCategoriesMain (CategoryName, Color, AppID) values ('Cuts', -65536, 'g')")
+        Execute("CREATE TRIGGER Locked BEFORE UPDATE ON ItemsMainAp WHEN NEW.ItemName = 'Locked' BEGIN SELECT RAISE(ABORT, 'locked'); END")
         AnswerMessageBoxes("Yes")
         Dim lstSeen As New List(Of String())
+        Dim lstRefused As New List(Of String)
         WhenShown(Of frmServicesMain)(Sub(list)
                                           For Each strDuration In {"", "30"}
                                               For Each strCategory In {"Nope", "Cuts"}
@@ -96,6 +118,8 @@ Public Class ListFormsTests
                                                                                    m.cmbCategory.Text = strCategory
                                                                                    m.cmbOnlineDuration.Text = strDuration
                                                                                    m.btnSaveAndClose.PerformClick()
+                                                                                   ' Refused, it still offers the categories to choose from.
+                                                                                   If m.Visible Then lstRefused.Add(CStr(m.cmbCategory.Items.Count))
                                                                                    If m.Visible Then m.btnClose.PerformClick()
                                                                                End Sub)
                                                   list.btnAdd.PerformClick()
@@ -107,8 +131,12 @@ Public Class ListFormsTests
                                           SelectName(list.ListBox1, "Haircut")
                                           WhenShown(Of frmServicesMod)(Sub(m)
                                                                            lstSeen.Add({m.txtItemName.Text, m.cmbCategory.Text})
-                                                                           m.txtItemName.Text = "Long Haircut"
                                                                            m.cmbCategory.SelectedIndex = m.cmbCategory.FindStringExact("Cuts")
+                                                                           ' A save the database refuses keeps the form and the entry.
+                                                                           m.txtItemName.Text = "Locked"
+                                                                           m.btnSaveAndClose.PerformClick()
+                                                                           lstRefused.AddRange({CStr(m.Visible), m.txtItemName.Text})
+                                                                           m.txtItemName.Text = "Long Haircut"
                                                                            m.btnSaveAndClose.PerformClick()
                                                                        End Sub)
                                           list.btnEdit.PerformClick()
@@ -120,13 +148,14 @@ Public Class ListFormsTests
                                       End Sub)
         Forms.frmMain.mnuServices.PerformClick()
 
-        Assert.Equal({"Invalid Category.  Please choose from the list of categories.", "Invalid Duration.", "Invalid Category.  Please choose from the list of categories.", "Delete Item Long Haircut?" & vbCrLf}, Messages.ToArray())
+        Assert.Equal({"Invalid Category.  Please choose from the list of categories.", "Invalid Duration.", "Invalid Category.  Please choose from the list of categories.", "locked", "Delete Item Long Haircut?"}, Messages.Select(Function(m) m.Split(":"c).Last().Trim()).ToArray())
+        Assert.Equal({"1", "1", "1", "True", "Locked"}, lstRefused.ToArray())
         Assert.Equal({"Haircut"}, lstSeen(0))
         Assert.Equal({"Haircut", "Cuts"}, lstSeen(1))
         Assert.Equal({"Long Haircut"}, lstSeen(2))
         Assert.Empty(lstSeen(3))
         Assert.Empty(Query("select ID from ItemsMainAp"))
-        Assert.Empty(LogLines())
+        Assert.Single(LogLines())
     End Sub
 
     <Fact>
@@ -158,6 +187,10 @@ Public Class ListFormsTests
                                                   Execute("insert into ApAppointmentsMain (CustomerName, ServiceCategoryID, CellColor, Deleted) values ('Jane Doe', " & intID & ", " & intRed & ", 0)")
                                                   SelectName(list.ListBox1, "Cuts")
                                                   WhenShown(Of frmServiceCategoriesMod)(Sub(m)
+                                                                                            ' A colour choice that is cancelled changes nothing.
+                                                                                            m.ColorDialog1.Color = Color.Green
+                                                                                            WhenShown(Of Form)(Sub(d) d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick(), Function(d) d.GetType().Name = "DialogForm")
+                                                                                            m.btnChooseNewColor.PerformClick()
                                                                                             lstSeen.Add({m.txtCategoryName.Text, CStr(m.PictureBox1.BackColor.ToArgb())})
                                                                                             m.txtCategoryName.Text = "Hair Cuts"
                                                                                             ChooseColour(m, Color.Blue)

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports Mono.Data.Sqlite
 Imports Xunit
 
@@ -90,6 +91,20 @@ Public MustInherit Class SalonTest
             End Using
         End Using
         Return lstRows
+    End Function
+
+    <DllImport("libc")>
+    Private Shared Function readlink(ByVal strPath As String, ByVal arrBuffer As Byte(), ByVal intSize As IntPtr) As IntPtr
+    End Function
+
+    ''' <summary>How many files the process holds open on the working folder's database.</summary>
+    Protected Function OpenDatabaseHandles() As Integer
+        Dim strDatabase As String = Path.Combine(Folder, "C:/SYSAFENApps/db/SYSAFENApps.sdf")
+        Dim arrBuffer(4095) As Byte
+        Return Directory.GetFiles("/proc/self/fd").Count(Function(f)
+                                                             Dim intLength As Integer = readlink(f, arrBuffer, New IntPtr(arrBuffer.Length)).ToInt32()
+                                                             Return intLength > 0 AndAlso Text.Encoding.UTF8.GetString(arrBuffer, 0, intLength) = strDatabase
+                                                         End Function)
     End Function
 
     Protected Sub Execute(ByVal strSQL As String)

@@ -44,6 +44,7 @@ Public Class SettingsTests
         objSettings.cmbWorkdayLength.Text = "8"
         objSettings.chkRoundedCorners.Checked = False
         objSettings.chkUseEmployeeSchedule.Checked = True
+        objSettings.cmbFirstDayOfWeek.Text = "Monday"
         objSettings.ColorDialog1.Color = Color.FromArgb(255, 10, 20, 30)
         WhenShown(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick(), Function(f) f.GetType().Name = "DialogForm")
         objSettings.btnTimeOffColor.PerformClick()
@@ -53,8 +54,9 @@ Public Class SettingsTests
         Assert.Equal({"Cuts and Color", "Springfield", "9:00 AM"}, arrMain.Take(3).ToArray())
         Assert.Equal(New TimeSpan(17, 0, 0), CDate(arrMain(3)).TimeOfDay)
         Assert.Equal(8D, arrMain(4))
-        Dim arrAp As Object() = Query("select RoundedCorners, GradientBackground, UseEmployeeSchedule, TimeOffColor from SettingsAp").Single()
+        Dim arrAp As Object() = Query("select RoundedCorners, GradientBackground, UseEmployeeSchedule, TimeOffColor, FirstDayOfWeek from SettingsAp").Single()
         Assert.Equal({False, True, True}, arrAp.Take(3).ToArray())
+        Assert.Equal("Monday", arrAp(4))
         Assert.Equal(CDec(Color.FromArgb(255, 10, 20, 30).ToArgb()), arrAp(3))
         Assert.Equal({CDec(Color.FromArgb(255, 10, 20, 30).ToArgb()), 5D}, Query("select CellColor from ApAppointmentsMain order by ID").Select(Function(r) r(0)).ToArray())
         ' Closing Settings reloads the main window's variables and caption.
@@ -73,5 +75,29 @@ Public Class SettingsTests
         objSettings.btnSaveAndClose.PerformClick()
         Assert.Equal(8D, Query("select WorkdayLength from SettingsMain").Single()(0))
         Assert.Empty(LogLines())
+    End Sub
+
+    <Fact>
+    Public Sub S10_AStartTimeThatIsNoTimeIsRefusedAndARecolourThatFailsIsShown()
+        AnswerMessageBoxes()
+        Dim objSettings As New frmSettingsMain
+        objSettings.Show()
+        objSettings.txtBusinessName.Text = "Cuts and Color"
+        objSettings.cmbWorkdayStartTime.Text = "soon"
+        objSettings.btnSaveAndClose.PerformClick()
+        Assert.True(objSettings.Visible)
+        Assert.Equal({"Invalid Workday Start Time."}, Messages.ToArray())
+        Assert.Equal("", Query("select BusinessName from SettingsMain").Single()(0))
+
+        Execute("insert into ApAppointmentsMain (CustomerName, CellColor, Deleted) values ('Time Off', 5, 0)")
+        Execute("CREATE TRIGGER Locked BEFORE UPDATE ON ApAppointmentsMain BEGIN SELECT RAISE(ABORT, 'locked'); END")
+        objSettings.cmbWorkdayStartTime.Text = "9:00 AM"
+        objSettings.ColorDialog1.Color = Color.Blue
+        WhenShown(Of Form)(Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick(), Function(f) f.GetType().Name = "DialogForm")
+        objSettings.btnTimeOffColor.PerformClick()
+        objSettings.btnSaveAndClose.PerformClick()
+        Assert.Equal(2, Messages.Count)
+        Assert.EndsWith("locked", Messages(1))
+        Assert.Equal("Cuts and Color", Query("select BusinessName from SettingsMain").Single()(0))
     End Sub
 End Class
