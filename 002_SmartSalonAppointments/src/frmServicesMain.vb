@@ -71,8 +71,8 @@ Public Class frmServicesMain
 
     Sub DeleteBlankRecords()
         strPublicProcedureName = System.Reflection.MethodInfo.GetCurrentMethod.Name
+        Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
         Try
-            Dim objConnection As SqlCeConnection = New SqlCeConnection(strPublicConnectionString)
             Dim strSQL As String = "DELETE from ItemsMain" & strPublicAppInitials & " where ItemName=@ItemName"
             Dim objCommand = New SqlCeCommand(strSQL, objConnection)
             objCommand.Parameters.AddWithValue("@ItemName", "*" & strPublicLoginID)
@@ -82,6 +82,7 @@ Public Class frmServicesMain
             PauseTime(0)
             FillListBox()
         Catch ex As Exception
+            objConnection.Close()
             MsgBox(ex.Message)
         End Try
     End Sub
