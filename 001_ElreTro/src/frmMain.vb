@@ -29,9 +29,6 @@ Public Class frmMain
         strPublicAppName = "SYSAFEN Access Update DB Util"
         ' -----------------------------------------------------------------------
         'CONNECTION STRING 
-        Dim ComputerName As String
-        ' -----------------------------------------------------------------------
-        ComputerName = System.Net.Dns.GetHostName
         ' The database is encrypted and opened read-write with this password. Persist Security
         ' Info=False keeps the password out of the connection's ConnectionString once it is open.
         strPublicConnectionString = "Data Source=C:\SYSAFENApps\db\SYSAFENApps.sdf;Encrypt Database=True;Password=YOUR_DB_PASSWORD;File Mode=read write;Persist Security Info=False;"
