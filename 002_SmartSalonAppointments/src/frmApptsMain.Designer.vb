@@ -25,7 +25,7 @@ Partial Class frmApptsMain
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmApptsMain))
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExportToVirtualCalendarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExportToVCalendarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.rad30MinuteInterval = New System.Windows.Forms.RadioButton
         Me.txtServiceDescription = New System.Windows.Forms.TextBox
         Me.MonthCalendar1 = New System.Windows.Forms.MonthCalendar
@@ -53,16 +53,16 @@ Partial Class frmApptsMain
         '
         'ToolsToolStripMenuItem
         '
-        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportToVirtualCalendarToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportToVCalendarToolStripMenuItem})
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
         Me.ToolsToolStripMenuItem.Text = "&Tools"
         '
-        'ExportToVirtualCalendarToolStripMenuItem
+        'ExportToVCalendarToolStripMenuItem
         '
-        Me.ExportToVirtualCalendarToolStripMenuItem.Name = "ExportToVirtualCalendarToolStripMenuItem"
-        Me.ExportToVirtualCalendarToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.ExportToVirtualCalendarToolStripMenuItem.Text = "&Export to VCalendar"
+        Me.ExportToVCalendarToolStripMenuItem.Name = "ExportToVCalendarToolStripMenuItem"
+        Me.ExportToVCalendarToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
+        Me.ExportToVCalendarToolStripMenuItem.Text = "&Export to VCalendar"
         '
         'rad30MinuteInterval
         '
@@ -297,7 +297,7 @@ Partial Class frmApptsMain
     End Sub
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExportToVirtualCalendarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToVCalendarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnMonthView As System.Windows.Forms.Button
     Friend WithEvents rad30MinuteInterval As System.Windows.Forms.RadioButton
     Friend WithEvents btnWeekView As System.Windows.Forms.Button

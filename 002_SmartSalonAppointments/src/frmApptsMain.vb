@@ -1480,7 +1480,7 @@ Public Class frmApptsMain
     ''' Writes to the user's Documents folder as &lt;initials&gt;.vcs. Only bookings in
     ''' AppointmentCollection are exported, which is whatever the current view loaded.
     ''' </summary>
-    Private Sub ExportToVirtualCalendarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToVirtualCalendarToolStripMenuItem.Click
+    Private Sub ExportToVCalendarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToVCalendarToolStripMenuItem.Click
         Dim strLocationToSave As String
         strLocationToSave = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         strLocationToSave = strLocationToSave & "\" & modPublicVars.strPublicAppInitials & ".vcs"

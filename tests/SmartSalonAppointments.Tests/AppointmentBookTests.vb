@@ -247,7 +247,7 @@ Public Class AppointmentBookTests
     <Fact>
     Public Sub S6_ExportWritesTheLoadedAppointmentsToAVCalendarFile()
         AnswerMessageBoxes()
-        objBook.ExportToVirtualCalendarToolStripMenuItem.PerformClick()
+        objBook.ExportToVCalendarToolStripMenuItem.PerformClick()
         Dim strFile As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\Ap.vcs"
         Assert.Equal({"Schedule has been saved to " & strFile}, Messages.ToArray())
         Dim arrLines As String() = File.ReadAllLines(strFile)
