@@ -517,8 +517,7 @@ Public Class frmApptsMain
 
     End Sub
     Private Sub Schedule1_ScheduleItemClick(ByVal ItemIndex As Long, ByVal Button As Integer, ByVal Shift As Integer)
-        Dim ShortItemIndex As Integer = CInt(ItemIndex)
-        Me.txtServiceDescription.Text = Me.Schedule1.AppointmentCollection.IndexOf(CStr(ShortItemIndex)).ToString
+        Me.txtServiceDescription.Text = Me.Schedule1.AppointmentCollection.IndexOf(CStr(ItemIndex)).ToString
         Try
 
 
@@ -964,11 +963,9 @@ Public Class frmApptsMain
     ''' </summary>
     Public Function ParseTime(ByVal TimeToParse) As Object
 
-        Dim strTimeArray() As String
         Try
-            Dim strFaultyTime As String = TimeToParse
-            strTimeArray = strFaultyTime.Split(" ".ToCharArray)
-            Return (strFaultyTime)
+            Dim strTime As String = TimeToParse
+            Return (strTime)
 
         Catch ex As Exception
 
@@ -983,12 +980,12 @@ Public Class frmApptsMain
     ''' Returns the text before the first space. "" gives "", while Nothing throws and nothing here
     ''' catches it.
     ''' </summary>
-    Public Function ParseDate(ByVal TimeToParse)
-        Dim strTimeArray() As String
+    Public Function ParseDate(ByVal DateToParse)
+        Dim strDateArray() As String
 
-        Dim strFaultyTime As String = TimeToParse
-        strTimeArray = strFaultyTime.Split(" ".ToCharArray)
-        Return (strTimeArray(0))
+        Dim strDate As String = DateToParse
+        strDateArray = strDate.Split(" ".ToCharArray)
+        Return (strDateArray(0))
     End Function
     ''' <summary>
     ''' Only a hit on an existing booking opens frmApptsEdit. Empty slots do nothing here.
@@ -1017,7 +1014,7 @@ Public Class frmApptsMain
     ''' non-numeric sort order gives Val 0, so the result is -1.
     ''' </summary>
     Public Function GetEmployeeSortIndex(ByVal EmployeeFullName As String)
-        Dim intEmployeeID As Object = 0
+        Dim intSortIndex As Object = 0
         Try
 
 
@@ -1035,7 +1032,7 @@ Public Class frmApptsMain
 
             If objDR.Read = True Then
                 If Not IsDBNull(objDR("NotebookSortOrder" & modPublicVars.strPublicAppInitials)) Then
-                    intEmployeeID = Val((objDR("NotebookSortOrder" & modPublicVars.strPublicAppInitials))) - 1
+                    intSortIndex = Val((objDR("NotebookSortOrder" & modPublicVars.strPublicAppInitials))) - 1
                 End If
 
             End If
@@ -1046,7 +1043,7 @@ Public Class frmApptsMain
             Call modUtils.LogError(Me.Name.ToString & ": " & modPublicVars.strPublicProcedureName & ": " & ex.Message & " ")
         End Try
 
-        Return (intEmployeeID)
+        Return (intSortIndex)
 
     End Function
 
@@ -1245,7 +1242,7 @@ Public Class frmApptsMain
         Try
             Me.strRefID = e.BaseObject.Key.ToString
 
-            Dim strCellColor As Integer
+            Dim intCellColor As Integer
             Dim intCustomerArrived As Integer
             Dim intDeleted As Integer
             Dim intSentReminderEmail As Integer
@@ -1291,7 +1288,7 @@ Public Class frmApptsMain
 
                     strCellContents = "" & objDR("CustomerName")
                     strMovePhone = "" & objDR("Phone")
-                    strCellColor = objDR("CellColor")
+                    intCellColor = objDR("CellColor")
                     strApptType = "" & objDR("ApptType")
                     Me.intCustomerID = objDR("CustomerID")
                     Me.intLength = (objDR("Length"))
@@ -1369,7 +1366,7 @@ Public Class frmApptsMain
 
             ' When the copy cannot be written, the delete below is skipped, so the original row
             ' stays active.
-            If Not modUtilsAppts.InsertApptRecord(True, Me.dtStartDate, Me.dtStartTime, Me.intCustomerID, strCellContents, Me.strRoomMoveTo, Me.intEmployeeID, Me.strMovePhone, strCellColor, _
+            If Not modUtilsAppts.InsertApptRecord(True, Me.dtStartDate, Me.dtStartTime, Me.intCustomerID, strCellContents, Me.strRoomMoveTo, Me.intEmployeeID, Me.strMovePhone, intCellColor, _
                 Me.intLength, intCustomerArrived, strApptType, intDeleted, intSentReminderEmail, Me.strRefID, Me.intServiceCategory1ID, Me.dtStartDate, intService1ID, _
                 strService1Name, intService2ID, strService2Name, intService3ID, strService3Name, intService4ID, strService4Name, intService5ID, strService5Name, _
                 intTicketed, intNoShow, intCheckedOut, intCustomerInService, intWaitingListID, strServiceDescriptionDisplay) Then Exit Try
