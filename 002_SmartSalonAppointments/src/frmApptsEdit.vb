@@ -54,25 +54,25 @@ Public Class frmApptsEdit
     Public strLastName As String
 
 #Region "Events"
-    Private Sub frmApptsEdit2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmApptsEdit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, including Close and Set Time Off, so the main grid is always
         ' refreshed after this dialog.
         ClearFields()
         frmApptsMain.RefreshGrid()
     End Sub
-    Private Sub frmApptsEdit2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmApptsEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.CancelButton = btnClose
         InitializeVars()
         PopulateLabel()
         PopulateServices()
         ' Must run after PopulateServices, because it only removes names from the list already
         ' loaded. If run on an empty list it removes nothing.
-        Call Populate2() 'populate services, but don't list the ones from the exclusions list
+        Call RemoveExcludedServices() 'populate services, but don't list the ones from the exclusions list
         PopulateDuration()
         ' Keeps the main form's duration in step with the 15 shown in the box, so Validations
         ' passes even if the user never touches the duration.
         frmApptsMain.intDurationAdd = 15
-        cmbDuration.Text = CStr(15)
+        cmbDuration.Text = "15"
         If frmApptsMain.strButtonClicked = "Add" Then
             Me.Text = "Add an appointment"
         Else
@@ -115,7 +115,7 @@ Public Class frmApptsEdit
         PublicDropTable("tmpApptServices" & strPublicLoginID)
         CreateTable()
         PopulateServices()
-        Call Populate2() 'populate services, but don't list the ones from the exclusions list
+        Call RemoveExcludedServices() 'populate services, but don't list the ones from the exclusions list
     End Sub
 #End Region
 
@@ -139,9 +139,9 @@ Public Class frmApptsEdit
             LogError("modUtils:" & strPublicProcedureName & ": " & ex.Message & " ")
         End Try
     End Sub
-    Sub Populate2()
+    Sub RemoveExcludedServices()
         Try
-            Dim strEmployeeName As String = ""
+            Dim strServiceName As String = ""
             'Get the services to exclude from the list
             Dim strSQLServiceExlusion As String = "select * from EmployeesServiceExclusions where EmployeeID=" & GetEmployeeID(frmApptsMain.strRoom)
             ' Exclusions are found by the employee behind frmApptsMain.strRoom, and each one is
@@ -151,8 +151,8 @@ Public Class frmApptsEdit
             Dim cmdServiceExlusion As New SqlServerCe.SqlCeCommand(strSQLServiceExlusion, connServiceExlusion)
             Dim readerServiceExlusion As SqlServerCe.SqlCeDataReader = cmdServiceExlusion.ExecuteReader
             While readerServiceExlusion.Read
-                strEmployeeName = GetServiceName(readerServiceExlusion("ServiceID"))
-                cmbService1.Items.Remove(strEmployeeName)
+                strServiceName = GetServiceName(readerServiceExlusion("ServiceID"))
+                cmbService1.Items.Remove(strServiceName)
             End While
             readerServiceExlusion.Close()
             connServiceExlusion.Close()
@@ -290,11 +290,10 @@ Public Class frmApptsEdit
     Private Sub ParseName(ByVal NameToParse As String)
         '----- This procedure takes in the first and last name from the add time form, and splits it apart
         ' so that the information can added to the database
-        Dim strParsetname As String = NameToParse
         Try
             ' Splits on single spaces. "First Last" gives "First" and "Last". A double space gives
             ' an empty entry. A three-word name puts the middle word in strLastName.
-            Dim strArray As String() = strParsetname.Split(" ".ToCharArray())
+            Dim strArray As String() = NameToParse.Split(" ".ToCharArray())
             strFirstName = strArray(0)
             ' With a one-word name this index is out of range. The empty Catch leaves strFirstName
             ' set and strLastName unchanged.
