@@ -136,9 +136,9 @@ Public Class frmToolsSplash
         lblMessage.Text = ""
         booPassValidation = True
         booExpired = False
-        Dim strVersion As FileVersionInfo = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
-        lblVersion.Text = "ver. " & strVersion.FileMajorPart & "." & strVersion.FileBuildPart
-        strVersion = Nothing
+        Dim objVersion As FileVersionInfo = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
+        lblVersion.Text = "ver. " & objVersion.FileMajorPart & "." & objVersion.FileBuildPart
+        objVersion = Nothing
         Me.Text = "Smart Salon Appointments"
     End Sub
 
@@ -165,7 +165,7 @@ Public Class frmToolsSplash
 
     End Sub
 
-    Private Sub frmWebAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmWebAddress.Click
+    Private Sub lblWebAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblWebAddress.Click
         DisplayURL("http://www.bookingsuite.example")
     End Sub
 
