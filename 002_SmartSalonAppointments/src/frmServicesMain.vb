@@ -196,10 +196,7 @@ Public Class frmServicesMain
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Handles binds this to btnServiceCategories whatever its name says.
-    ''' </summary>
-    Private Sub btnCategoryColors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnServiceCategories.Click
+    Private Sub btnServiceCategories_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnServiceCategories.Click
         frmServiceCategoriesMain.ShowDialog()
     End Sub
 End Class

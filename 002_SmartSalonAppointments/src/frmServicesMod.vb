@@ -258,7 +258,7 @@ Public Class frmServicesMod
             'This catches the error when filling the combo when a blank in the database creates an empty entry in the combo
         End Try
     End Sub
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotalDuration.Click
+    Private Sub lblTotalDuration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTotalDuration.Click
     End Sub
     Private Sub cmbOnlineDuration_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbOnlineDuration.SelectedIndexChanged
         ' The minutes are shown as hours, so 90 shows "Length:1.5 hrs" and 15 shows "Length:0.25
