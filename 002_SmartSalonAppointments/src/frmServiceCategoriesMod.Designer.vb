@@ -24,7 +24,7 @@ Partial Class frmServiceCategoriesMod
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmServiceCategoriesMod))
         Me.btnClose = New System.Windows.Forms.Button()
-        Me.btnSaveAndCLose = New System.Windows.Forms.Button()
+        Me.btnSaveAndClose = New System.Windows.Forms.Button()
         Me.btnChooseNewColor = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.txtCategoryName = New System.Windows.Forms.TextBox()
@@ -46,16 +46,16 @@ Partial Class frmServiceCategoriesMod
         Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.btnClose.UseVisualStyleBackColor = True
         '
-        'btnSaveAndCLose
+        'btnSaveAndClose
         '
-        Me.btnSaveAndCLose.Image = My.Resources.Resources.ok
-        Me.btnSaveAndCLose.Location = New System.Drawing.Point(123, 89)
-        Me.btnSaveAndCLose.Name = "btnSaveAndCLose"
-        Me.btnSaveAndCLose.Size = New System.Drawing.Size(106, 38)
-        Me.btnSaveAndCLose.TabIndex = 13
-        Me.btnSaveAndCLose.Text = "Save"
-        Me.btnSaveAndCLose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me.btnSaveAndCLose.UseVisualStyleBackColor = True
+        Me.btnSaveAndClose.Image = My.Resources.Resources.ok
+        Me.btnSaveAndClose.Location = New System.Drawing.Point(123, 89)
+        Me.btnSaveAndClose.Name = "btnSaveAndClose"
+        Me.btnSaveAndClose.Size = New System.Drawing.Size(106, 38)
+        Me.btnSaveAndClose.TabIndex = 13
+        Me.btnSaveAndClose.Text = "Save"
+        Me.btnSaveAndClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnSaveAndClose.UseVisualStyleBackColor = True
         '
         'btnChooseNewColor
         '
@@ -110,7 +110,7 @@ Partial Class frmServiceCategoriesMod
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(352, 138)
         Me.Controls.Add(Me.btnClose)
-        Me.Controls.Add(Me.btnSaveAndCLose)
+        Me.Controls.Add(Me.btnSaveAndClose)
         Me.Controls.Add(Me.btnChooseNewColor)
         Me.Controls.Add(Me.GroupBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -128,7 +128,7 @@ Partial Class frmServiceCategoriesMod
 
     End Sub
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Friend WithEvents btnSaveAndCLose As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAndClose As System.Windows.Forms.Button
     Friend WithEvents btnChooseNewColor As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents txtCategoryName As System.Windows.Forms.TextBox

@@ -98,7 +98,7 @@ Public Class frmServiceCategoriesMod
         intColor = ColorDialog1.Color.ToArgb
         PictureBox1.BackColor = Color.FromArgb(intColor)
     End Sub
-    Private Sub btnSaveAndCLose_Click(sender As Object, e As EventArgs) Handles btnSaveAndCLose.Click
+    Private Sub btnSaveAndClose_Click(sender As Object, e As EventArgs) Handles btnSaveAndClose.Click
         Validations()
         If booPassValidations = False Then
             Exit Sub

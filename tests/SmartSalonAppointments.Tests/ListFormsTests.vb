@@ -176,7 +176,7 @@ Public Class ListFormsTests
                                                       WhenShown(Of frmServiceCategoriesMod)(Sub(m)
                                                                                                 m.txtCategoryName.Text = strName
                                                                                                 ChooseColour(m, Color.Red)
-                                                                                                If strName <> "Unsaved" Then m.btnSaveAndCLose.PerformClick()
+                                                                                                If strName <> "Unsaved" Then m.btnSaveAndClose.PerformClick()
                                                                                                 If m.Visible Then m.btnClose.PerformClick()
                                                                                             End Sub)
                                                       list.btnAdd.PerformClick()
@@ -194,7 +194,7 @@ Public Class ListFormsTests
                                                                                             lstSeen.Add({m.txtCategoryName.Text, CStr(m.PictureBox1.BackColor.ToArgb())})
                                                                                             m.txtCategoryName.Text = "Hair Cuts"
                                                                                             ChooseColour(m, Color.Blue)
-                                                                                            m.btnSaveAndCLose.PerformClick()
+                                                                                            m.btnSaveAndClose.PerformClick()
                                                                                         End Sub)
                                                   list.btnEdit.PerformClick()
                                                   lstSeen.Add(Names(list.ListBox1))
