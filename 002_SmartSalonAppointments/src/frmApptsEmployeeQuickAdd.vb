@@ -12,7 +12,7 @@ Public Class frmApptsEmployeeQuickAdd
         Me.Text = "Add Employee"
         ' The ID is taken when the dialog opens, before any name is typed. WriteData only updates
         ' this row, so a row with this ID must already exist at save time.
-        intEmployeeID = CInt(GetMainID("EmployeesMain", "FullName"))
+        intEmployeeID = GetMainID("EmployeesMain", "FullName")
     End Sub
 
     Private Sub ClearFields()
